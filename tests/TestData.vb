@@ -1,0 +1,68 @@
+''' <summary>
+''' What the tests share: the test database emptied of accounts and receipts, rows added through
+''' Lib.DB, and the main window signed in as the program does it.
+''' </summary>
+Friend Module TestData
+
+    ' The first user of the schema stays, so the program can still sign in.
+    Function OpenCleanDatabase() As DatabaseManagerClass
+        Dim db As New DatabaseManagerClass
+        Dim err As String = ""
+        Assert.True(db.OpenDatabaseConnection(err), err)
+        db.ExecuteSQL("delete from receipts")
+        db.ExecuteSQL("delete from accounts")
+        Return db
+    End Function
+
+    Function AddAccount(db As DatabaseManagerClass, name As String, balance As Decimal) As AccountsClass
+        Dim account As New AccountsClass With {.AccountHolderName = name, .AccountBalance = balance}
+        Dim err As String = ""
+        Assert.True(account.InsertIntoDatabase(db, err, True), err)
+        Return LoadAccount(db, name)
+    End Function
+
+    Function LoadAccount(db As DatabaseManagerClass, name As String) As AccountsClass
+        Dim account As New AccountsClass
+        Dim err As String = ""
+        Assert.True(account.LoadFromDatabaseByAccountHolderName(db, name, err), err)
+        Return account
+    End Function
+
+    ' Stores a receipt and redoes the balances from its date, as the money windows do.
+    Sub AddReceipt(db As DatabaseManagerClass, number As String, receipt_date As String, amount As Decimal, source As AccountsClass, destination As AccountsClass)
+        Dim receipt As New ReceiptClass With {.ReceiptNumber = number, .ReceiptDate = receipt_date, .ReceiptAmount = amount,
+            .SourceAccountID = If(source Is Nothing, -1, source.AccountID),
+            .DestinationAccountID = If(destination Is Nothing, -1, destination.AccountID)}
+        Dim err As String = ""
+        Assert.True(receipt.InsertIntoDatabase(db, err, True), err)
+        Assert.True(AccountsClass.RecalculateReceipts(db, receipt_date, err, True), err)
+    End Sub
+
+    Function Receipts(db As DatabaseManagerClass) As DataTable
+        Return db.GetDataTable("select * from receipts order by receiptdate, receiptid")
+    End Function
+
+    ' Shows the main window and answers its login dialog with the first user.
+    Function SignIn() As ApplicationMainWindow
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each form As Form In Application.OpenForms
+                        Dim login As ApplicationLoginWindow = TryCast(form, ApplicationLoginWindow)
+                        If login IsNot Nothing AndAlso login.Visible Then
+                            timer.Stop()
+                            login.txUserName.Text = "admin"
+                            login.txPassword.Text = "admin"
+                            login.Button1.PerformClick()
+                            Exit For
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            Dim main As New ApplicationMainWindow()
+            main.Show()
+            Return main
+        End Using
+    End Function
+
+End Module
