@@ -1,11 +1,10 @@
 Public Class SignInTests
+    Inherits DatabaseTest
 
     <Fact>
     Public Sub SigningInWithTheFirstUserFillsBothGrids()
-        Dim db As DatabaseManagerClass = OpenCleanDatabase()
         Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
         AddReceipt(db, "D1", "2026-01-05", 5, Nothing, ann)
-        db.CloseDatabase("")
 
         Using main As ApplicationMainWindow = SignIn()
             Assert.Equal("admin", main.LoggedUser.UserName)

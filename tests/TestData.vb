@@ -66,3 +66,16 @@ Friend Module TestData
     End Function
 
 End Module
+
+''' <summary>
+''' A test class whose every test starts on the emptied test database.
+''' </summary>
+Public MustInherit Class DatabaseTest
+    Implements IDisposable
+
+    Protected ReadOnly db As DatabaseManagerClass = OpenCleanDatabase()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        db.CloseDatabase("")
+    End Sub
+End Class
