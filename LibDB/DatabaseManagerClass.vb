@@ -4,6 +4,7 @@
 ''' </summary>
 Public Class DatabaseManagerClass
     Private Connection As MySqlConnection = Nothing
+    Private Transaction As MySqlTransaction = Nothing
 
     Public Function OpenDatabaseConnection(ByRef err As String) As Boolean
         Try
@@ -17,8 +18,35 @@ Public Class DatabaseManagerClass
         End Try
     End Function
 
+    ''' <summary>
+    ''' Starts a transaction for the statements that follow: CommitTransaction keeps them, and
+    ''' closing the connection before it undoes them.
+    ''' </summary>
+    Public Function BeginTransaction(ByRef err As String) As Boolean
+        Try
+            Transaction = Connection.BeginTransaction()
+            Return True
+        Catch ex As Exception
+            err = ex.Message
+            Return False
+        End Try
+    End Function
+
+    Public Function CommitTransaction(ByRef err As String) As Boolean
+        Try
+            Transaction.Commit()
+            Transaction = Nothing
+            Return True
+        Catch ex As Exception
+            err = ex.Message
+            Return False
+        End Try
+    End Function
+
+    ' Closing rolls back a transaction that was not committed.
     Public Function CloseDatabase(ByRef err As String) As Boolean
         Try
+            Transaction = Nothing
             If Connection IsNot Nothing Then Connection.Close()
             Connection = Nothing
             Return True
@@ -30,7 +58,7 @@ Public Class DatabaseManagerClass
 
     ' The values in args are bound in order to @0, @1, ...
     Private Function CreateCommand(sql As String, args() As Object) As MySqlCommand
-        Dim cmd As New MySqlCommand(sql, Connection)
+        Dim cmd As New MySqlCommand(sql, Connection, Transaction)
         For i As Integer = 0 To args.Length - 1
             cmd.Parameters.AddWithValue("@" & i, args(i))
         Next

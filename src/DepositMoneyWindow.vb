@@ -100,12 +100,14 @@ Public Class DepositMoneyWindow
 
             Receipt.DestinationAccountID = Account.AccountID
             Dim MinDate As String = Receipt.ReceiptDate
+            ' Nothing below is kept unless all of it succeeds.
+            If (Not Database.BeginTransaction(Err)) Then Throw New Exception(Err)
 
             ' An edit deletes the old receipt and then inserts the new one instead of updating it
             ' in place.
             If (Me.Mode = "Edit") Then
-                'delete old receipt
-                Database.ExecuteSQL("delete from receipts where receiptid=@0", New Object() {OldReceipt.ReceiptID})
+                'delete old receipt; no row deleted means it was edited or removed meanwhile
+                If (Database.ExecuteSQL("delete from receipts where receiptid=@0", New Object() {OldReceipt.ReceiptID}) = 0) Then Throw New Exception("The receipt does not exist.")
 
                 ' Dates are "yyyy-MM-dd" strings, so string order is date order. MinDate takes the
                 ' earlier of the old and new dates, so the recalculation covers both.
@@ -116,7 +118,10 @@ Public Class DepositMoneyWindow
 
             If (Not AccountsClass.RecalculateReceipts(Database, MinDate, Err, True)) Then Throw New Exception(Err)
 
-            ' The window closes only on success; after an error it stays open for correction.
+            If (Not Database.CommitTransaction(Err)) Then Throw New Exception(Err)
+
+            ' The window closes only on success; after an error it stays open for correction, and
+            ' closing the connection undoes what was written.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         Catch ex As Exception

@@ -106,10 +106,17 @@ Public Class DrawMoneyWindow
             rec.SourceAccountID = src.AccountID
 
             Dim startDate As String = rec.ReceiptDate
+            ' Nothing below is kept unless all of it succeeds.
+            If mgr.BeginTransaction(msg) = False Then
+                Throw New Exception(msg)
+            End If
 
             If Mode = "Edit" Then
-                ' An edit is a delete of the old row followed by a fresh insert.
-                mgr.ExecuteSQL("delete from receipts where receiptid=@0", OldReceipt.ReceiptID)
+                ' An edit is a delete of the old row followed by a fresh insert. No row deleted means
+                ' the receipt was edited or removed meanwhile.
+                If mgr.ExecuteSQL("delete from receipts where receiptid=@0", OldReceipt.ReceiptID) = 0 Then
+                    Throw New Exception("The receipt does not exist.")
+                End If
                 ' Dates are stored as yyyy-MM-dd text, so string comparison orders them by date.
                 ' Recalculation starts at the earlier of the old and new dates, so balances after
                 ' a receipt moved later are redone too.
@@ -124,9 +131,12 @@ Public Class DrawMoneyWindow
             If AccountsClass.RecalculateReceipts(mgr, startDate, msg, True) = False Then
                 Throw New Exception(msg)
             End If
+            If mgr.CommitTransaction(msg) = False Then
+                Throw New Exception(msg)
+            End If
 
             ' The dialog closes with OK only after insert and recalculation both succeed; on error
-            ' it stays open.
+            ' it stays open, and closing the connection undoes what was written.
             DialogResult = DialogResult.OK
         Catch ex As Exception
             MessageBox.Show("Could not open database connection.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

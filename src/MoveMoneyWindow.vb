@@ -121,10 +121,16 @@ Public Class MoveMoneyWindow
             rcp.SourceAccountID = sa.AccountID
             rcp.DestinationAccountID = da.AccountID
             Dim first_date As String = rcp.ReceiptDate
+            ' Nothing below is kept unless all of it succeeds.
+            If dbm.BeginTransaction(err) = False Then
+                Throw New Exception(err)
+            End If
             If Mode = "Edit" Then
                 ' An edit is a delete followed by an insert. The old row must be gone before the
-                ' new one is inserted.
-                dbm.ExecuteSQL("delete from receipts where receiptid=@0", OldReceipt.ReceiptID)
+                ' new one is inserted; no row deleted means it was edited or removed meanwhile.
+                If dbm.ExecuteSQL("delete from receipts where receiptid=@0", OldReceipt.ReceiptID) = 0 Then
+                    Throw New Exception("The receipt does not exist.")
+                End If
                 ' Dates are "yyyy-MM-dd" strings, so comparing them as text gives calendar order.
                 ' Recalculation starts at the earlier of the old and new dates, so receipts
                 ' between the two dates are redone when a receipt is moved either way.
@@ -138,8 +144,11 @@ Public Class MoveMoneyWindow
             If AccountsClass.RecalculateReceipts(dbm:=dbm, from_date:=first_date, err:=err, suppress_rights:=True) = False Then
                 Throw New Exception(err)
             End If
+            If dbm.CommitTransaction(err) = False Then
+                Throw New Exception(err)
+            End If
             ' Setting DialogResult closes the modal dialog. After an error it stays open so the
-            ' user can retry.
+            ' user can retry, and closing the connection undoes what was written.
             DialogResult = DialogResult.OK
         Catch ex As Exception
             MessageBox.Show("Could not open database connection.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -112,6 +112,64 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub EditWhoseInsertFailsKeepsTheOldReceipt()
+        Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
+        Dim bob As AccountsClass = AddAccount(db, "Bob", 0)
+        AddReceipt(db, "D1", "2026-01-05", 5, Nothing, ann)
+        AddReceipt(db, "W1", "2026-01-06", 2, ann, Nothing)
+        AddReceipt(db, "M1", "2026-01-07", 3, ann, bob)
+        Dim old_receipts As ReceiptClass() = Receipts(db).Rows.Cast(Of DataRow).Select(
+            Function(r)
+                Dim receipt As New ReceiptClass
+                Assert.True(receipt.LoadReceiptByReceiptID(db, r("receiptid"), ""))
+                Return receipt
+            End Function).ToArray()
+        ' Longer than the receipt number column, so the insert after the delete fails.
+        Dim too_long As New String("9"c, 51)
+
+        Using window As New DepositMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipts(0)}
+            window.Show()
+            window.txReceiptNumber.Text = too_long
+            Assert.Equal("Error", ClickClosingMessageBox(window.Button1))
+        End Using
+        Using window As New DrawMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipts(1)}
+            window.Show()
+            window.txReceiptNumber.Text = too_long
+            Assert.Equal("Error", ClickClosingMessageBox(window.Button1))
+        End Using
+        Using window As New MoveMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipts(2)}
+            window.Show()
+            window.txReceiptNumber.Text = too_long
+            Assert.Equal("Error", ClickClosingMessageBox(window.Button1))
+        End Using
+
+        Assert.Equal(old_receipts.Select(Function(r) r.ReceiptID), Receipts(db).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("receiptid"))))
+        Assert.Equal(10D, LoadAccount(db, "Ann").AccountBalance)
+    End Sub
+
+    <Fact>
+    Public Sub SecondEditOfTheSameReceiptIsRefused()
+        Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
+        AddReceipt(db, "W1", "2026-01-05", 2, ann, Nothing)
+        Dim old_receipt As New ReceiptClass
+        Assert.True(old_receipt.LoadReceiptByReceiptID(db, Receipts(db).Rows(0)("receiptid"), ""))
+
+        Using first As New DrawMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt},
+              second As New DrawMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt}
+            first.Show()
+            second.Show()
+            first.txAmount.Text = "3"
+            first.Button1.PerformClick()
+            Assert.Equal(DialogResult.OK, first.DialogResult)
+            second.txAmount.Text = "4"
+            Assert.Equal("Error", ClickClosingMessageBox(second.Button1))
+        End Using
+
+        Assert.Equal(3D, CDec(Assert.Single(Receipts(db).Rows.Cast(Of DataRow))("receiptamount")))
+        Assert.Equal(7D, LoadAccount(db, "Ann").AccountBalance)
+    End Sub
+
+    <Fact>
     Public Sub RefreshButtonsShowWhatWasWrittenBehindTheirBack()
         Using main As ApplicationMainWindow = SignIn()
             Assert.Equal(0, main.AccountsDataGridVIew.Rows.Count)

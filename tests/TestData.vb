@@ -42,6 +42,27 @@ Friend Module TestData
         Return db.GetDataTable("select * from receipts order by receiptdate, receiptid")
     End Function
 
+    ' Clicks the button and closes the message box that the click shows; returns the box's caption.
+    Function ClickClosingMessageBox(button As Button) As String
+        Dim caption As String = Nothing
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each form As Form In Application.OpenForms
+                        If form.GetType().Name = "MessageBoxForm" AndAlso form.Visible Then
+                            timer.Stop()
+                            caption = form.Text
+                            form.Close()
+                            Exit For
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            button.PerformClick()
+        End Using
+        Return caption
+    End Function
+
     ' Shows the main window and answers its login dialog with the first user.
     Function SignIn() As ApplicationMainWindow
         Using timer As New Timer With {.Interval = 50}
