@@ -93,8 +93,7 @@ Public Class JobTests
         Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
         Dim bob As AccountsClass = AddAccount(db, "Bob", 0)
         AddReceipt(db, "M1", "2026-01-05", 3, ann, bob)
-        Dim old_receipt As New ReceiptClass
-        Assert.True(old_receipt.LoadReceiptByReceiptID(db, Receipts(db).Rows(0)("receiptid"), ""))
+        Dim old_receipt As ReceiptClass = LoadReceipt(db, Receipts(db).Rows(0))
 
         Using window As New MoveMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt}
             window.Show()
@@ -118,12 +117,7 @@ Public Class JobTests
         AddReceipt(db, "D1", "2026-01-05", 5, Nothing, ann)
         AddReceipt(db, "W1", "2026-01-06", 2, ann, Nothing)
         AddReceipt(db, "M1", "2026-01-07", 3, ann, bob)
-        Dim old_receipts As ReceiptClass() = Receipts(db).Rows.Cast(Of DataRow).Select(
-            Function(r)
-                Dim receipt As New ReceiptClass
-                Assert.True(receipt.LoadReceiptByReceiptID(db, r("receiptid"), ""))
-                Return receipt
-            End Function).ToArray()
+        Dim old_receipts As ReceiptClass() = Receipts(db).Rows.Cast(Of DataRow).Select(Function(r) LoadReceipt(db, r)).ToArray()
         ' Longer than the receipt number column, so the insert after the delete fails.
         Dim too_long As New String("9"c, 51)
 
@@ -151,8 +145,7 @@ Public Class JobTests
     Public Sub SecondEditOfTheSameReceiptIsRefused()
         Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
         AddReceipt(db, "W1", "2026-01-05", 2, ann, Nothing)
-        Dim old_receipt As New ReceiptClass
-        Assert.True(old_receipt.LoadReceiptByReceiptID(db, Receipts(db).Rows(0)("receiptid"), ""))
+        Dim old_receipt As ReceiptClass = LoadReceipt(db, Receipts(db).Rows(0))
 
         Using first As New DrawMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt},
               second As New DrawMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt}

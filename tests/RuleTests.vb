@@ -27,8 +27,7 @@ Public Class RuleTests
         AddReceipt(db, "D1", "2026-01-10", 100, Nothing, ann)
         AddReceipt(db, "W1", "2026-01-20", 30, ann, Nothing)
         AddReceipt(db, "D2", "2026-01-30", 10, Nothing, ann)
-        Dim old_receipt As New ReceiptClass
-        Assert.True(old_receipt.LoadReceiptByReceiptID(db, Receipts(db).Rows(0)("receiptid"), ""))
+        Dim old_receipt As ReceiptClass = LoadReceipt(db, Receipts(db).Rows(0))
 
         Using window As New DepositMoneyWindow With {.Mode = "Edit", .OldReceipt = old_receipt}
             window.Show()

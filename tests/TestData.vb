@@ -42,48 +42,53 @@ Friend Module TestData
         Return db.GetDataTable("select * from receipts order by receiptdate, receiptid")
     End Function
 
-    ' Clicks the button and closes the message box that the click shows; returns the box's caption.
-    Function ClickClosingMessageBox(button As Button) As String
-        Dim caption As String = Nothing
+    ' Loads the receipt of a row of Receipts(db).
+    Function LoadReceipt(db As DatabaseManagerClass, row As DataRow) As ReceiptClass
+        Dim receipt As New ReceiptClass
+        Assert.True(receipt.LoadReceiptByReceiptID(db, row("receiptid"), ""))
+        Return receipt
+    End Function
+
+    ' Runs start while a timer waits for the first visible form that matches, and answers it.
+    Private Sub RunAnswering(matches As Func(Of Form, Boolean), answer As Action(Of Form), start As Action)
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
-                    For Each form As Form In Application.OpenForms
-                        If form.GetType().Name = "MessageBoxForm" AndAlso form.Visible Then
-                            timer.Stop()
-                            caption = form.Text
-                            form.Close()
-                            Exit For
-                        End If
-                    Next
+                    Dim shown As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso matches(f))
+                    If shown IsNot Nothing Then
+                        timer.Stop()
+                        answer(shown)
+                    End If
                 End Sub
             timer.Start()
-            button.PerformClick()
+            start()
         End Using
+    End Sub
+
+    ' Clicks the button and closes the message box that the click shows; returns the box's caption.
+    Function ClickClosingMessageBox(button As Button) As String
+        Dim caption As String = Nothing
+        RunAnswering(Function(f) f.GetType().Name = "MessageBoxForm",
+                     Sub(f)
+                         caption = f.Text
+                         f.Close()
+                     End Sub,
+                     AddressOf button.PerformClick)
         Return caption
     End Function
 
     ' Shows the main window and answers its login dialog with the first user.
     Function SignIn() As ApplicationMainWindow
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each form As Form In Application.OpenForms
-                        Dim login As ApplicationLoginWindow = TryCast(form, ApplicationLoginWindow)
-                        If login IsNot Nothing AndAlso login.Visible Then
-                            timer.Stop()
-                            login.txUserName.Text = "admin"
-                            login.txPassword.Text = "admin"
-                            login.Button1.PerformClick()
-                            Exit For
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            Dim main As New ApplicationMainWindow()
-            main.Show()
-            Return main
-        End Using
+        Dim main As New ApplicationMainWindow()
+        RunAnswering(Function(f) TypeOf f Is ApplicationLoginWindow,
+                     Sub(f)
+                         Dim login As ApplicationLoginWindow = f
+                         login.txUserName.Text = "admin"
+                         login.txPassword.Text = "admin"
+                         login.Button1.PerformClick()
+                     End Sub,
+                     AddressOf main.Show)
+        Return main
     End Function
 
 End Module
