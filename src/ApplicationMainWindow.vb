@@ -45,7 +45,7 @@ Public Class ApplicationMainWindow
 
         'Load accounts from the database
 
-        If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+        If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
             MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             db.CloseDatabase("")
 
@@ -81,7 +81,7 @@ Public Class ApplicationMainWindow
 
         'Load accounts from the database
 
-        If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+        If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
             MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             db.CloseDatabase("")
 
@@ -111,7 +111,7 @@ Public Class ApplicationMainWindow
 
                 'Load accounts from the database
 
-                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                     MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     db.CloseDatabase("")
                     Exit Sub
@@ -125,13 +125,13 @@ Public Class ApplicationMainWindow
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         ' Nothing happens when no account row is selected.
-        If Me.AccountsDataGridVIew.SelectedRows.Count = 0 Then
+        If Me.AccountsDataGridView.SelectedRows.Count = 0 Then
             Exit Sub
         End If
 
         ' The grid must have an "accountid" column. SelectedRows(0) is the whole selected row
         ' because the grid uses full row selection.
-        Dim selected_account = Me.AccountsDataGridVIew.SelectedRows(0).Cells("accountid").Value
+        Dim selected_account = Me.AccountsDataGridView.SelectedRows(0).Cells("accountid").Value
 
         Using iw As New AddAccountWindow()
             ' The connection stays open for the whole modal edit and is reused to reload the grid
@@ -163,7 +163,7 @@ Public Class ApplicationMainWindow
             ' The accounts grid is reloaded only when the edit dialog returns OK.
             If iw.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'Load accounts again
-                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                     MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     db.CloseDatabase("")
 
@@ -194,7 +194,7 @@ Public Class ApplicationMainWindow
                 End If
 
                 'Load accounts from the database
-                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                     MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     db.CloseDatabase("")
                     Exit Sub
@@ -253,7 +253,7 @@ Public Class ApplicationMainWindow
                 End If
 
                 'Load accounts from the database
-                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                     MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     db.CloseDatabase("")
                     Exit Sub
@@ -288,7 +288,7 @@ Public Class ApplicationMainWindow
                 End If
 
                 'Load accounts from the database
-                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+                If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                     MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     db.CloseDatabase("")
                     Exit Sub
@@ -356,7 +356,7 @@ Public Class ApplicationMainWindow
             End If
 
             'Load accounts from the database
-            If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridVIew, db, errmsg) Then
+            If Not GUIModule.FillDGVWithAccounts(Me.AccountsDataGridView, db, errmsg) Then
                 MessageBox.Show("Can not load accounts from the database." & vbNewLine & errmsg, "Fatal Error!!!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 db.CloseDatabase("")
                 Exit Sub

@@ -165,12 +165,12 @@ Public Class JobTests
     <Fact>
     Public Sub RefreshButtonsShowWhatWasWrittenBehindTheirBack()
         Using main As ApplicationMainWindow = SignIn()
-            Assert.Equal(0, main.AccountsDataGridVIew.Rows.Count)
+            Assert.Equal(0, main.AccountsDataGridView.Rows.Count)
             Dim ann As AccountsClass = AddAccount(db, "Ann", 10)
             AddReceipt(db, "D1", "2026-01-05", 5, Nothing, ann)
 
             main.Button3.PerformClick()
-            Assert.Equal("Ann", main.AccountsDataGridVIew.Rows(0).Cells("accountholdername").Value)
+            Assert.Equal("Ann", main.AccountsDataGridView.Rows(0).Cells("accountholdername").Value)
             Assert.Equal(0, main.ReceiptsDataGridView.Rows.Count)
             main.TabControl1.SelectedTab = main.TabPage2
             main.Button8.PerformClick()

@@ -8,8 +8,8 @@ Public Class SignInTests
 
         Using main As ApplicationMainWindow = SignIn()
             Assert.Equal("admin", main.LoggedUser.UserName)
-            Assert.Equal("Ann", main.AccountsDataGridVIew.Rows(0).Cells("accountholdername").Value)
-            Assert.Equal(15D, CDec(main.AccountsDataGridVIew.Rows(0).Cells("accountbalance").Value))
+            Assert.Equal("Ann", main.AccountsDataGridView.Rows(0).Cells("accountholdername").Value)
+            Assert.Equal(15D, CDec(main.AccountsDataGridView.Rows(0).Cells("accountbalance").Value))
             Assert.Equal("D1", main.ReceiptsDataGridView.Rows(0).Cells("receiptnumber").Value)
             Assert.Equal("Ann", main.ReceiptsDataGridView.Rows(0).Cells("destinationaccount").Value)
         End Using
